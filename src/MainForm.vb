@@ -9,15 +9,15 @@ Public Class MainForm
     Private Const TC As String = "*.tc"
     Private Const SIMENUM As Integer = 1  '締切後１分間はリストに残しておく
     ''' <summary>
-    ''' Starts with a backslash because it is appended directly to Application.StartupPath.
+    ''' Starts with a slash because it is appended directly to Application.StartupPath.
     ''' </summary>
-    Private Const CONFIG_PATH = "\keibawatch.config"
-    Private Const SONAR_PATH = "C:\uma\sonar2\"
+    Private Const CONFIG_PATH = "/keibawatch.config"
+    Private Const SONAR_PATH = "C:/uma/sonar2/"
 
     ''' <summary>
     ''' Default only; LoadSonarIniFile overwrites it at load.
     ''' </summary>
-    Private UMA_PATH As String = "c:\uma\"
+    Private UMA_PATH As String = "c:/uma/"
 
     Private _ntp As NtpClient
     Private Shared _configData As New configData
@@ -89,7 +89,7 @@ Public Class MainForm
         If Not LoadSonarIniFile() Then
         End If
 
-        _conv.FileName = Application.StartupPath + "\CodeTable.csv"
+        _conv.FileName = Application.StartupPath + "/CodeTable.csv"
 
         '入力データを整形して競馬場リストにうめる
         If LoadDataLabFile() Then
@@ -107,13 +107,13 @@ Public Class MainForm
 
             '今日のデータを見つける
             Dim filePath As String = String.Format(Date.Today.ToString("yyyyMMdd"))
-            filePath = DAT_PATH + "\" + filePath
+            filePath = DAT_PATH + "/" + filePath
 
             Dim i As Integer
             Dim t_file As Stream = Nothing
             Dim max_loopcount As Integer = 10
             ' The folder exists here because LoadDataLabFile opened RARace.dat inside it.
-            files = System.IO.Directory.GetFiles(UMA_PATH + filePath + "\")
+            files = System.IO.Directory.GetFiles(UMA_PATH + filePath + "/")
             For Each fname In files
                 If fname Like "*" + Date.Today.ToString("yyyyMMdd") + TC Then
                     RunFileToBuffer(fname)
@@ -711,7 +711,7 @@ ErrExit:
 
         '今日のデータを見つける
         Dim filePath As String = String.Format(Date.Today.ToString("yyyyMMdd"))
-        filePath = DAT_PATH + "\" + filePath
+        filePath = DAT_PATH + "/" + filePath
 
         'ファイルにシェアード属性がつくため、読み取り足りず、取得するのを一定時間待つようにする
         Dim i As Integer
@@ -721,7 +721,7 @@ ErrExit:
         ' all. File.Open either returns a stream or throws.
         For i = 0 To max_loopcount - 1
             Try
-                t_file = System.IO.File.Open(UMA_PATH + filePath + "\" + RARace, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)
+                t_file = System.IO.File.Open(UMA_PATH + filePath + "/" + RARace, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)
                 If t_file IsNot Nothing Then
                     Exit For
                 End If
@@ -794,7 +794,7 @@ ErrExit:
 
         '今日のデータを見つける
         filePath = String.Format(Date.Today.ToString("yyyyMMdd"))
-        filePath = DAT_PATH + "\" + filePath
+        filePath = DAT_PATH + "/" + filePath
 
         If System.IO.Directory.Exists(UMA_PATH + filePath) Then
             ' While the folder exists the level is only raised, so a loaded state of 3 is kept.
@@ -809,7 +809,7 @@ ErrExit:
             'ファイルが見つからない場合
             ClearJyoLabel()
 
-        ElseIf System.IO.File.Exists(UMA_PATH + filePath + "\" + RARace) Then
+        ElseIf System.IO.File.Exists(UMA_PATH + filePath + "/" + RARace) Then
             ' Once loaded, later changes arrive through FileSystemWatcher1 rather than this poll.
             If _level >= 3 Then
                 'すでに読み込み済みの場合は何もしない
@@ -817,11 +817,11 @@ ErrExit:
             End If
 
             'RARACEのファイルが作成されていたら読み込んで終了
-            RunFileToBuffer(UMA_PATH + filePath + "\" + RARace)
+            RunFileToBuffer(UMA_PATH + filePath + "/" + RARace)
 
             'TC_ ファイルがあれば書き込んでおく
             Dim files As String()
-            files = System.IO.Directory.GetFiles(UMA_PATH + filePath + "\")
+            files = System.IO.Directory.GetFiles(UMA_PATH + filePath + "/")
             For Each fname In files
                 ' The name must contain today's yyyyMMdd followed somewhere by ".tc".
                 If fname Like "*" + Date.Today.ToString("yyyyMMdd") + TC Then
@@ -1022,7 +1022,7 @@ ErrExit:
 
             i = 0
             s = rdr.ReadLine
-            UMA_PATH = s.Substring(1, 1) + ":\uma\"
+            UMA_PATH = s.Substring(1, 1) + ":/uma/"
 
             rdr.Close()
             rdr = Nothing
@@ -1094,7 +1094,7 @@ ErrExit:
             If _configData.Sound1 Is Nothing Then
                 With _configData
                     .TopMost = True
-                    Dim basePath As String = Application.StartupPath & "\"
+                    Dim basePath As String = Application.StartupPath & "/"
                     .Sound1 = basePath & "５分前.wav"
                     .Sound2 = basePath & "２分前.wav"
                     .Sound3 = basePath & "１分前.wav"

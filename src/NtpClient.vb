@@ -72,7 +72,7 @@ Public Class NtpClient
         sock.Close()
         '機能なし
 
-        Dim sw As New System.IO.StreamWriter(_app_startup_path + "\temp.txt")
+        Dim sw As New System.IO.StreamWriter(_app_startup_path + "/temp.txt")
         sw.BaseStream.Seek(0, System.IO.SeekOrigin.End)
         sw.Close()
 
