@@ -50,6 +50,17 @@ Public Class MainForm
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
         LoadConfigDataFile()
+
+        ' Added once here: LoadDataLabFile and the poll in SetFileSystemWatcher only set the folder.
+        With FileSystemWatcher1
+            .NotifyFilter = IO.NotifyFilters.FileName Or IO.NotifyFilters.LastWrite Or IO.NotifyFilters.LastAccess
+            ' Events are raised on the form's thread, so the handlers may update controls
+            ' directly.
+            .SynchronizingObject = Me
+            AddHandler .Changed, AddressOf DoFileToBuffer
+            AddHandler .Created, AddressOf DoFileToBuffer
+            AddHandler .Renamed, AddressOf DoFileToBuffer_Renamed
+        End With
     End Sub 'New
 
     '---------------------------------------------------------------------
@@ -754,14 +765,6 @@ ErrExit:
 
             With FileSystemWatcher1
                 .Path = UMA_PATH + filePath
-
-                .NotifyFilter = IO.NotifyFilters.FileName Or IO.NotifyFilters.LastWrite Or IO.NotifyFilters.LastAccess
-                ' Events are raised on the form's thread, so the handlers may update controls
-                ' directly.
-                .SynchronizingObject = Me
-                AddHandler .Changed, AddressOf DoFileToBuffer
-                AddHandler .Created, AddressOf DoFileToBuffer
-                AddHandler .Renamed, AddressOf DoFileToBuffer_Renamed
             End With
 
             _level = 3
@@ -817,6 +820,7 @@ ErrExit:
             End If
 
             'RARACEのファイルが作成されていたら読み込んで終了
+            FileSystemWatcher1.Path = UMA_PATH + filePath
             RunFileToBuffer(UMA_PATH + filePath + "/" + RARace)
 
             'TC_ ファイルがあれば書き込んでおく
