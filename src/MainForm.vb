@@ -102,6 +102,10 @@ Public Class MainForm
 
         _conv.FileName = Application.StartupPath + "/CodeTable.csv"
 
+        'NTPで時刻合わせ
+        _ntp = New NtpClient(Application.StartupPath, _configData.NtpAddress, _configData.NtpPort, _configData.NtpHttp)
+        _ntp.SetNtpTime()
+
         '入力データを整形して競馬場リストにうめる
         If LoadDataLabFile() Then
             'ラベルに表示

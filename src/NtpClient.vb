@@ -89,7 +89,9 @@ Public Class NtpClient
 
     Public Sub SetNtpTime()
         On Error Resume Next
-        Dim dt As DateTime = GetNtpTime()
+        ' The failure sentinel stays when GetNtpTime throws, so the HTTP page is asked next.
+        Dim dt As DateTime = DateTime.Parse("00:00:00")
+        dt = GetNtpTime()
         If dt = DateTime.Parse("00:00:00") Then
             dt = GetNtpTimeHttp()
             If dt = DateTime.Parse("00:00:00") Then
