@@ -14,12 +14,8 @@ Module Harness
         Assert.Equal(0, p.ExitCode)
     End Sub
 
-    ' A new working folder holding today's races (no SPEC: only sonar.ini), away from a minute's
-    ' end so that times taken from Hm keep their distance to now.
+    ' A new working folder holding today's races (no SPEC: only sonar.ini).
     Function NewDay(ByVal ParamArray specs() As String) As String
-        While Now.Second > 55
-            Threading.Thread.Sleep(200)
-        End While
         Dim root As String = Path.Combine(Path.GetTempPath(), "keibawatch-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(root)
         DataProgram("races", root, String.Join(" ", specs))
@@ -27,8 +23,12 @@ Module Harness
         Return root
     End Function
 
-    ' HHmm of now plus some minutes.
+    ' HHmm of now plus some minutes, taken away from a minute's end so that it keeps its distance
+    ' to now while the test runs.
     Function Hm(ByVal minutes As Double) As String
+        While Now.Second > 55
+            Threading.Thread.Sleep(200)
+        End While
         Return Now.AddMinutes(minutes).ToString("HHmm")
     End Function
 

@@ -10,5 +10,7 @@ bash "$root/stubs/ntp-standins.sh" start && stop+="; bash '$root/stubs/ntp-stand
 trap "$stop" EXIT
 sleep 1
 cd "$root/tests/bin/Debug/net48"
+# The tests' race times are minutes from now: a time zone where it is about noon keeps them in today.
+export TZ=Etc/GMT$(printf %+d $((10#$(date -u +%H) - 12)))
 DISPLAY=:97 LANG=ja_JP.UTF-8 FONTCONFIG_FILE="$root/stubs/fonts.conf" mono keibawatch.Tests.exe 2>&1 |
     grep -v -e '^ALSA lib' -e 'Gtk-WARNING' -e "fallback 'C' locale"
