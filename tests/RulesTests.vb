@@ -2,7 +2,7 @@
 Public Class RulesTests
 
     <Fact>
-    Sub ColourLevelsChangeAtEachThreshold()
+    Sub ColourLevelsAndTheirSoundsChangeAtEachThreshold()
         WriteConfig()
         Dim f As New MainForm
         Dim level = Function(m As Integer, s As Integer) CInt(CallPrivate(f, "TextColorLevel", 0, m, s))
@@ -11,6 +11,10 @@ Public Class RulesTests
                      {level(5, 1), level(5, 0), level(2, 1), level(2, 0), level(1, 1), level(1, 0), level(0, 11), level(0, 10)})
         ' 締切 until a minute past the close, then レース中; -999 clears a finished course.
         Assert.Equal({-1, -1, -2, -3}, {level(0, 0), level(0, -30), level(-1, -30), level(-999, -999)})
+        ' Each level that sounds plays its own wav: the first warning Sound1 ... the close Sound5.
+        Dim wave = Function(n As Integer) CStr(CallPrivate(f, "GetWaveByTextLevel", n))
+        Assert.Equal({ExeDir & "/５分前.wav", ExeDir & "/２分前.wav", ExeDir & "/１分前.wav", ExeDir & "/１０秒前.wav", Nothing},
+                     {wave(3), wave(2), wave(1), wave(0), wave(-1)})
         f.Dispose()
     End Sub
 

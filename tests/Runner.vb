@@ -13,6 +13,10 @@ Module Runner
                              failed += 1
                              Console.WriteLine("FAIL " & i.TestDisplayName & ": " & i.ExceptionMessage & vbLf & i.ExceptionStackTrace)
                          End Sub
+        r.OnErrorMessage = Sub(i)
+                               failed += 1
+                               Console.WriteLine("ERROR " & i.ExceptionMessage)
+                           End Sub
         r.OnExecutionComplete = Sub(i) finished.Set()
         r.Start()
         finished.WaitOne()
