@@ -18,7 +18,7 @@ Public Class MainFormTests
         NewDay("05:" & Hm(5), "06:" & Hm(1))
         Dim f As MainForm = Start()
         Pump(1200)
-        ' The close is a minute before the start: between 3 and 4 minutes are left.
+        ' The close is a minute before the start: about 3 to 4 minutes are left (2:59 at a second's edge).
         Assert.Matches("^[2-4]分[0-5][0-9]秒$", Find(f, "JyoSimekiri1").Text)
         Assert.Equal(Color.Yellow, Find(f, "JyoSimekiri1").BackColor)
         Assert.Equal("締切", Find(f, "JyoSimekiri2").Text)
