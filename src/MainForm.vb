@@ -1130,9 +1130,13 @@ ErrExit:
         For Each p In ps
             'p.ProcessNameにプロセス名が入っている
             If p.Id <> myProcess.Id Then
-                If p.ProcessName = "sonar" Then
-                    Return True
-                End If
+                Try
+                    If p.ProcessName = "sonar" Then
+                        Return True
+                    End If
+                Catch ex As InvalidOperationException
+                    ' The process has exited since the listing: pass it over.
+                End Try
             End If
         Next
 

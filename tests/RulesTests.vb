@@ -30,4 +30,20 @@ Public Class RulesTests
         Assert.Equal("終了", Find(f, "JyoSimekiri2").Text)
         f.Close()
     End Sub
+
+    <Fact>
+    Sub TheProcessCheckPassesOverProcessesThatEndWhileItWalksThem()
+        WriteConfig()
+        Dim f As New MainForm
+        Dim busy As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("bash", "-c 'while :; do /bin/true; done'") With {.UseShellExecute = False})
+        Dim t As Date = Now.AddSeconds(3)
+        Try
+            While Now < t
+                Assert.False(CBool(CallPrivate(f, "ChkSonarProcess")))
+            End While
+        Finally
+            busy.Kill()
+        End Try
+        f.Dispose()
+    End Sub
 End Class
