@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Drives the real form: a working folder written by the data stand-in, pumped messages.

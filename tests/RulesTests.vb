@@ -35,7 +35,7 @@ Public Class RulesTests
     Sub TheProcessCheckPassesOverProcessesThatEndWhileItWalksThem()
         WriteConfig()
         Dim f As New MainForm
-        Dim busy As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("bash", "-c 'while :; do /bin/true; done'") With {.UseShellExecute = False})
+        Dim busy As Process = Process.Start(New ProcessStartInfo("bash", "-c 'while :; do /bin/true; done'") With {.UseShellExecute = False})
         Dim t As Date = Now.AddSeconds(3)
         Try
             While Now < t
