@@ -57,19 +57,25 @@ Public Class NtpClient
 
         'ソケットの作成
         Dim sock As Socket = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
+        ' A lost request or reply ends the wait with a SocketException, so SetNtpTime asks the
+        ' HTTP page next.
+        sock.ReceiveTimeout = 3000
 
-        'ホスト名解決
-        sock.Connect(sEndPoint)
+        Try
+            'ホスト名解決
+            sock.Connect(sEndPoint)
 
-        If (sock.Connected = False) Then
-            Return DateTime.Parse("00:00:00")
-        End If
+            If (sock.Connected = False) Then
+                Return DateTime.Parse("00:00:00")
+            End If
 
-        'NTPサーバーへのデータ送信
-        sock.Send(sAsciiByte)
-        nSockError = sock.Receive(nRecvByte)
-        'NTPサーバーへのソケット切断
-        sock.Close()
+            'NTPサーバーへのデータ送信
+            sock.Send(sAsciiByte)
+            nSockError = sock.Receive(nRecvByte)
+        Finally
+            'NTPサーバーへのソケット切断
+            sock.Close()
+        End Try
         '機能なし
 
         Dim sw As New System.IO.StreamWriter(_app_startup_path + "/temp.txt")

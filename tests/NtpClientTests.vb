@@ -10,20 +10,29 @@ Public Class NtpClientTests
     <Fact>
     Sub WithoutNtpTheHttpPageIsAskedAndWithoutEitherNoErrorIsRaised()
         Dim asked As Integer
-        Using page As New Net.HttpListener
+        Using page As New Net.HttpListener, silent As New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Loopback, 12398))
             page.Prefixes.Add("http://127.0.0.1:12390/")
             page.Start()
-            page.BeginGetContext(Sub(r)
-                                     Try
-                                         page.EndGetContext(r).Response.Close()
-                                         asked += 1
-                                     Catch
-                                     End Try
-                                 End Sub, Nothing)
-            ' Nothing listens on the NTP port.
-            Call New NtpClient(ExeDir, "127.0.0.1", 12399, "http://127.0.0.1:12390/ntp").SetNtpTime()
+            ' Nothing listens on 12399; 12398 takes the request and never answers.
+            For Each port As Integer In {12399, 12398}
+                page.BeginGetContext(Sub(r)
+                                         Try
+                                             Dim asking As Net.HttpListenerContext = page.EndGetContext(r)
+                                             asked += 1
+                                             asking.Response.Close()
+                                         Catch
+                                         End Try
+                                     End Sub, Nothing)
+                Dim ntp As New NtpClient(ExeDir, "127.0.0.1", port, "http://127.0.0.1:12390/ntp")
+                ' A call that still waits is ended, so that a failure doesn't hold the run.
+                Dim sync As New Threading.Thread(AddressOf ntp.SetNtpTime)
+                sync.Start()
+                Dim returned As Boolean = sync.Join(10000)
+                If Not returned Then sync.Abort()
+                Assert.True(returned)
+            Next
         End Using
-        Assert.Equal(1, asked)
+        Assert.Equal(2, asked)
         Call New NtpClient(ExeDir, "127.0.0.1", 12399, "http://127.0.0.1:12390/ntp").SetNtpTime()
     End Sub
 End Class
