@@ -137,6 +137,7 @@ Public Class NtpClient
             Dim sr As New System.IO.StreamReader(st, ef)
             Dim html As String
             html = sr.ReadToEnd()
+            res.Close()
 
             Dim tag0(16) As String
 
