@@ -575,7 +575,7 @@ Public Class MainForm
         End If
 
         ' This runs every tick to poll for today's folder. It returns early once RARace.dat is
-        ' loaded and _level is 3.
+        ' loaded for today and _level is 3.
         SetFileSystemWatcher()
 
     End Sub
@@ -804,8 +804,9 @@ ErrExit:
         filePath = DAT_PATH + "/" + filePath
 
         If System.IO.Directory.Exists(UMA_PATH + filePath) Then
-            ' While the folder exists the level is only raised, so a loaded state of 3 is kept.
-            If _level < 2 Then
+            ' While the watched folder exists the level is only raised, so a loaded state of 3 is
+            ' kept. A new day's folder starts again from 2, so that its RARace.dat is read.
+            If _level < 2 Or FileSystemWatcher1.Path <> UMA_PATH + filePath Then
                 _level = 2
             End If
         Else

@@ -66,6 +66,20 @@ Public Class MainFormTests
         DataProgram("change", root, "05", "1", changed)
         Assert.True(PumpUntil(Function() Find(f, "JyoHassoTime1").ForeColor = Color.Red))
         Assert.Equal(changed.Insert(2, ":"), Find(f, "JyoHassoTime1").Text)
+
+        ' The date changes (12 hours on, or 13 back where the zones end) while the new day's races
+        ' are already there: they take the old day's place.
+        Dim zone As String = Environment.GetEnvironmentVariable("TZ")
+        Dim h As Integer = Date.UtcNow.Hour
+        Try
+            Environment.SetEnvironmentVariable("TZ", If(h >= 10, "Etc/GMT-" & (24 - h), "Etc/GMT+" & (h + 1)))
+            DataProgram("races", root, "09:1200")
+            TimeZoneInfo.ClearCachedData()
+            Assert.True(PumpUntil(Function() Find(f, "JyoText1").Text = "阪神"))
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zone)
+            TimeZoneInfo.ClearCachedData()
+        End Try
         f.Close()
     End Sub
 
