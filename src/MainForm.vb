@@ -1085,9 +1085,10 @@ ErrExit:
 
     Private Sub LoadConfigDataFile()
         Dim ERR_PATH As String = Application.StartupPath & CONFIG_PATH
+        Dim fs As System.IO.FileStream = Nothing
 
         Try
-            Dim fs As New System.IO.FileStream(ERR_PATH, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            fs = New System.IO.FileStream(ERR_PATH, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim xml As New System.Xml.Serialization.XmlSerializer(GetType(configData))
 
             '読み込んで逆シリアル化する
@@ -1098,6 +1099,9 @@ ErrExit:
             _configData = CType(obj, configData)
         Catch ex As Exception
         Finally
+            ' A file that fails to deserialize is closed here too, so that SaveConfigDataFile can
+            ' rewrite it.
+            If fs IsNot Nothing Then fs.Close()
             'ファイルからオブジェクトが読み込まれていない場合
             'デフォルトコンストラクタで作択されたインスタンスを使う。
             If _configData.Sound1 Is Nothing Then
