@@ -27,11 +27,11 @@ Public Class NtpClient
         Dim wMiliseconds As Short     ' ミリ秒
     End Structure
 
-    Sub New(ByVal spath As String, Optional ByVal s As String = "ntp.nict.jp", Optional ByVal port As Integer = 123, Optional ByVal ntp_http As String = "http://ntp-b1.nict.go.jp/cgi-bin/ntp")
+    Sub New(ByVal spath As String, Optional ByVal s As String = DEFAULT_NTP, Optional ByVal port As Integer = DEFAULT_PORT, Optional ByVal ntp_http As String = DEFAULT_NTP_HTTP)
         SetNtpServer(spath, s, port, ntp_http)
     End Sub
 
-    Public Function SetNtpServer(ByVal spath As String, Optional ByVal s As String = "ntp.nict.jp", Optional ByVal port As Integer = 123, Optional ByVal ntp_http As String = "http://ntp-b1.nict.go.jp/cgi-bin/ntp")
+    Public Function SetNtpServer(ByVal spath As String, Optional ByVal s As String = DEFAULT_NTP, Optional ByVal port As Integer = DEFAULT_PORT, Optional ByVal ntp_http As String = DEFAULT_NTP_HTTP)
         Me._ntp_server_name = s
         Me._port_num = port
         Me._app_startup_path = spath
