@@ -39,10 +39,8 @@ Public Class NtpClient
     End Function
 
     Public Function GetNtpTime() As DateTime
-        Dim sAsciiString As System.Text.Encoding = System.Text.Encoding.ASCII
-        Dim sAsciiByte(47) As Byte
-        sAsciiByte(0) = 011
-        Dim nSockError As Integer
+        Dim sRequestByte(47) As Byte
+        sRequestByte(0) = 011
 
         Dim sHost As IPHostEntry
         Dim sIp As IPAddress
@@ -70,8 +68,8 @@ Public Class NtpClient
             End If
 
             'NTPサーバーへのデータ送信
-            sock.Send(sAsciiByte)
-            nSockError = sock.Receive(nRecvByte)
+            sock.Send(sRequestByte)
+            sock.Receive(nRecvByte)
         Finally
             'NTPサーバーへのソケット切断
             sock.Close()
