@@ -982,7 +982,7 @@ ErrExit:
             If char_jyo <> _jv_ra_race(i).id.JyoCD Then
                 jyo_num = jyo_num + 1
                 j = 0
-                _middle_format(jyo_num) = New MiddleFormat(_conv.GetCodeName("2001", _jv_ra_race(i).id.JyoCD, 3), 1)
+                _middle_format(jyo_num) = New MiddleFormat(_conv.GetCodeName("2001", _jv_ra_race(i).id.JyoCD, 3), SIMENUM)
                 char_jyo = _jv_ra_race(i).id.JyoCD
             End If
 
