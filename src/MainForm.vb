@@ -121,12 +121,9 @@ Public Class MainForm
             Dim fname As String
 
             '今日のデータを見つける
-            Dim filePath As String = String.Format(Date.Today.ToString("yyyyMMdd"))
+            Dim filePath As String = Date.Today.ToString("yyyyMMdd")
             filePath = DAT_PATH + "/" + filePath
 
-            Dim i As Integer
-            Dim t_file As Stream = Nothing
-            Dim max_loopcount As Integer = 10
             ' The folder exists here because LoadDataLabFile opened RARace.dat inside it.
             files = System.IO.Directory.GetFiles(UMA_PATH + filePath + "/")
             For Each fname In files
@@ -502,7 +499,7 @@ Public Class MainForm
                     If fMin(i) <> 0 Then
                         dispStr(i) += fMin(i).ToString & "分"
                     End If
-                    dispStr(i) += String.Format("{0:00}", fSec(i)).ToString & "秒"
+                    dispStr(i) += String.Format("{0:00}", fSec(i)) & "秒"
                     Dim fCheck As Integer = TextColorLevel(fHour(i), fMin(i), fSec(i))
 
                     ' The negative levels replace the count with a word: -1 gives 締切 and -2 gives
@@ -581,46 +578,43 @@ Public Class MainForm
     End Sub
 
     Private Function SetForeAndBackColor(ByRef l As Label, ByVal ho As Integer, ByVal mi As Integer, ByVal se As Integer, ByVal dispText As String)
-        Dim s_l As Label
-        s_l = l
         Select Case TextColorLevel(ho, mi, se)
             Case -3
-                s_l.BackColor = Color.FromArgb(239, 239, 239)
-                s_l.ForeColor = Color.Black
+                l.BackColor = Color.FromArgb(239, 239, 239)
+                l.ForeColor = Color.Black
             Case -2
-                s_l.BackColor = Color.GreenYellow
-                s_l.ForeColor = Color.Black
+                l.BackColor = Color.GreenYellow
+                l.ForeColor = Color.Black
             Case -1
-                s_l.BackColor = Color.Red
-                s_l.ForeColor = Color.White
+                l.BackColor = Color.Red
+                l.ForeColor = Color.White
             Case 0
-                s_l.BackColor = Color.Red
-                s_l.ForeColor = Color.White
+                l.BackColor = Color.Red
+                l.ForeColor = Color.White
             Case 1
-                s_l.BackColor = Color.Orange
-                s_l.ForeColor = Color.White
+                l.BackColor = Color.Orange
+                l.ForeColor = Color.White
             Case 2
-                s_l.BackColor = Color.LightSalmon
-                s_l.ForeColor = Color.Black
+                l.BackColor = Color.LightSalmon
+                l.ForeColor = Color.Black
             Case 3
-                s_l.BackColor = Color.Yellow
-                s_l.ForeColor = Color.Black
+                l.BackColor = Color.Yellow
+                l.ForeColor = Color.Black
             Case 4
-                s_l.BackColor = Color.SkyBlue
-                s_l.ForeColor = Color.Black
+                l.BackColor = Color.SkyBlue
+                l.ForeColor = Color.Black
         End Select
 
 
 
-        s_l.Text = dispText
+        l.Text = dispText
 
         'テキストの表示位置
-        s_l.TextAlign = ContentAlignment.MiddleRight
+        l.TextAlign = ContentAlignment.MiddleRight
         ' Word states such as 締切 are centred, and counts stay right-aligned.
         If TextColorLevel(ho, mi, se) < 0 Then
-            s_l.TextAlign = ContentAlignment.MiddleCenter
+            l.TextAlign = ContentAlignment.MiddleCenter
         End If
-        s_l = Nothing
         SetForeAndBackColor = TextColorLevel(ho, mi, se)
     End Function
     '---------------------------------------------------------------------
@@ -725,7 +719,7 @@ ErrExit:
         LoadDataLabFile = False
 
         '今日のデータを見つける
-        Dim filePath As String = String.Format(Date.Today.ToString("yyyyMMdd"))
+        Dim filePath As String = Date.Today.ToString("yyyyMMdd")
         filePath = DAT_PATH + "/" + filePath
 
         'ファイルにシェアード属性がつくため、読み取り足りず、取得するのを一定時間待つようにする
@@ -800,7 +794,7 @@ ErrExit:
         Dim filePath As String
 
         '今日のデータを見つける
-        filePath = String.Format(Date.Today.ToString("yyyyMMdd"))
+        filePath = Date.Today.ToString("yyyyMMdd")
         filePath = DAT_PATH + "/" + filePath
 
         If System.IO.Directory.Exists(UMA_PATH + filePath) Then
@@ -925,9 +919,9 @@ ErrExit:
                             ' and 11-12 are the race number. Any exception, such as an empty slot
                             ' or a short name, just skips that course.
                             If _middle_format(i)._jyotext = Path.GetFileName(p).Substring(0, 2) AndAlso _
-                                (Long.Parse(_middle_format(i)._m_format(0).HassoTime.Year) = Long.Parse(Path.GetFileName(p).Substring(2, 4)) And _
-                                Long.Parse(_middle_format(i)._m_format(0).HassoTime.Month) = Long.Parse(Path.GetFileName(p).Substring(6, 2)) And _
-                                Long.Parse(_middle_format(i)._m_format(0).HassoTime.Day) = Long.Parse(Path.GetFileName(p).Substring(8, 2))) Then
+                                (_middle_format(i)._m_format(0).HassoTime.Year = Long.Parse(Path.GetFileName(p).Substring(2, 4)) And _
+                                _middle_format(i)._m_format(0).HassoTime.Month = Long.Parse(Path.GetFileName(p).Substring(6, 2)) And _
+                                _middle_format(i)._m_format(0).HassoTime.Day = Long.Parse(Path.GetFileName(p).Substring(8, 2))) Then
 
                                 ' For example, chars 11-12 of "05" select race index 4.
                                 Dim j As Integer = Integer.Parse(Path.GetFileName(p).Substring(11, 2)) - 1
