@@ -1061,11 +1061,11 @@ ErrExit:
     End Function
 
     Public Sub SaveConfigDataFile(ByVal con As configData)
-        Dim ERR_PATH As String = Application.StartupPath & CONFIG_PATH
+        Dim configPath As String = Application.StartupPath & CONFIG_PATH
 
         Try
             ' FileMode.Create truncates any existing file before the new XML is written.
-            Dim fs As New System.IO.FileStream(ERR_PATH, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            Dim fs As New System.IO.FileStream(configPath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim xml As New System.Xml.Serialization.XmlSerializer(GetType(configData))
 
             'シリアル化し、書き込む
@@ -1078,11 +1078,11 @@ ErrExit:
     End Sub
 
     Private Sub LoadConfigDataFile()
-        Dim ERR_PATH As String = Application.StartupPath & CONFIG_PATH
+        Dim configPath As String = Application.StartupPath & CONFIG_PATH
         Dim fs As System.IO.FileStream = Nothing
 
         Try
-            fs = New System.IO.FileStream(ERR_PATH, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            fs = New System.IO.FileStream(configPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim xml As New System.Xml.Serialization.XmlSerializer(GetType(configData))
 
             '読み込んで逆シリアル化する
